@@ -92,6 +92,8 @@ Public Class cUpd
     Public Overridable Function CheckAll(ByRef Mensaje As String, ByVal ActualizarVersion As Boolean) As List(Of cScript)
         Dim Scr = Me.AllScripts(Mensaje)
         Dim Scr2Run As New List(Of cScript)
+        ' The lists raise Version while they are built; the count starts again from the stored one.
+        Version = Me.Check_VERSION_BBDD_PLANWEB()
 
         ' Revisa que scripts hay que ejecutar
         For Each s In Scr

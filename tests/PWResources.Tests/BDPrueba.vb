@@ -26,9 +26,9 @@ Public Class BDPrueba
         Return New cbasedatos(Me.Conexion, type, version)
     End Function
 
-    Function Leer(ByVal SQL As String) As Object
+    Function Leer(ByVal SQL As String) As String
         Using cmd As New NpgsqlCommand(SQL, Me.Conexion)
-            Return cmd.ExecuteScalar()
+            Return Convert.ToString(cmd.ExecuteScalar())
         End Using
     End Function
 
