@@ -29,17 +29,16 @@ Public Class cQueryGen
     End Class
 
     ''' <summary>
-    ''' One value for the column Columna, sent as the parameter @Nombre.
+    ''' One value for the column Columna, sent as the parameter @Nombre; str_, the only type src/
+    ''' uses, goes as text.
     ''' </summary>
     Public Class cParam2Insert
         Public Nombre As String
         Public Valor As Object
-        Public Tipo As eTipoDato
         Public Columna As String
         Sub New(ByVal aNombre As String, ByVal aValor As Object, ByVal aTipo As eTipoDato, ByVal aColumna As String)
             Me.Nombre = aNombre
             Me.Valor = aValor
-            Me.Tipo = aTipo
             Me.Columna = aColumna
         End Sub
     End Class
