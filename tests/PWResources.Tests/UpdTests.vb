@@ -84,7 +84,7 @@ Public Class UpdTests
         Dim Mensaje As String = String.Empty
         Assert.True(New CS_PGSQL_00000_Exists(0).Execute(bd, Mensaje), Mensaje)
         bd.EjecutarComando("CREATE TABLE CATALOGPRO (nombre varchar)")
-        Assert.Equal("cS_00010_PWCatalogProcesoBoton", Pendientes(bd, ActualizarVersion:=True).First(), ignoreCase:=True)
+        Assert.Equal("cS_00010_PWCatalogProcesoBoton", Pendientes(bd, ActualizarVersion:=True).First())
         Assert.Equal(20171001, upd.Check_VERSION_BBDD_PLANWEB())
     End Sub
 
