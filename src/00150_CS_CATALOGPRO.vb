@@ -34,13 +34,13 @@ Public Class CS_ORA_00150_CATALOGPRO
         Nombre = "00150_CATALOGPRO"
         Check = "T*CATALOGPRO"
 
-        ' ALL_TABLES is matched on the uppercase name Oracle stores. The doubled quotes yield the
+        ' USER_TABLES is matched on the uppercase name Oracle stores. The doubled quotes yield the
         ' quoted column "VALUE". NOMBRE is a primary key here, so duplicate names are rejected.
         scriptSQL = "
 DECLARE
   v_ex number := 0;    
 BEGIN
-  Select count(*) into v_ex FROM ALL_TABLES WHERE table_name='CATALOGPRO';     
+  Select count(*) into v_ex FROM USER_TABLES WHERE table_name='CATALOGPRO';     
   if (v_ex=0) then
       execute immediate 'CREATE TABLE CATALOGPRO (NOMBRE VARCHAR2(50) NOT NULL,""VALUE"" CLOB NULL,TIPO NUMERIC(10,0) NOT NULL,CONSTRAINT PK_CATALOGPRO PRIMARY KEY (NOMBRE))';
   end if; 

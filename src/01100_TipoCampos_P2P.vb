@@ -236,27 +236,27 @@ Public Class CS_ORA_CFD_01110_P2P
 DECLARE
   v_ex number := 0;    
 BEGIN
-  Select count(*) into v_ex FROM ALL_TABLES WHERE table_name='WF_CTTIPOPROCESOBOTON';     
+  Select count(*) into v_ex FROM USER_TABLES WHERE table_name='WF_CTTIPOPROCESOBOTON';     
   if (v_ex=0) then
       execute immediate 'CREATE TABLE WF_CTTIPOPROCESOBOTON (ID NUMBER(10,0) NOT NULL, NOMBRE VARCHAR2(50) NOT NULL)';
   end if;
 
-  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTTIPOROLPARAMETRIZABLE' and column_name='NOMBRE'; 
+  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTTIPOROLPARAMETRIZABLE' and column_name='NOMBRE'; 
   if (v_ex=0) then
       execute immediate 'ALTER TABLE WF_CTTIPOROLPARAMETRIZABLE ADD (NOMBRE VARCHAR2(50))';      
   end if;   
  
-  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTPROCESOBOTON' and column_name='SQLVALID'; 
+  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTPROCESOBOTON' and column_name='SQLVALID'; 
   if (v_ex=0) then
       execute immediate 'ALTER TABLE WF_CTPROCESOBOTON ADD (SQLVALID clob)';      
   end if;  
 
-  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTPROCESOBOTON' and column_name='ASINCRONO'; 
+  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTPROCESOBOTON' and column_name='ASINCRONO'; 
   if (v_ex=0) then
       execute immediate 'ALTER TABLE WF_CTPROCESOBOTON ADD (ASINCRONO NUMERIC(1,0))';      
   end if;  
 
-  Select count(*) into v_ex FROM ALL_TABLES WHERE table_name = upper('CatTipo_Script');     
+  Select count(*) into v_ex FROM USER_TABLES WHERE table_name = upper('CatTipo_Script');     
   if (v_ex=0) then
       execute immediate 'CREATE TABLE CatTipo_Script(
                               Id number(10) NOT NULL,

@@ -54,8 +54,8 @@ Public Class CS_ORA_01100_TipoCampos_P2P
     Me.Check = String.Empty
 
     ' Oracle needs no IDENTITY_INSERT here: Ids are given directly and unlisted columns stay NULL.
-    ' The formulas carry no title alias. For id 27 the type is clob, and the literal '''''' stores
-    ' the two characters ''. Oracle reads '' as NULL.
+    ' The formulas carry no title alias. For ids 26 and 27 the type is clob, and the literal ''''''
+    ' stores the two characters ''. Oracle reads '' as NULL.
     Me.scriptSQL = "
 DECLARE
   v_ex number := 0;  
@@ -67,7 +67,7 @@ BEGIN
 
   select count(*) into v_ex FROM CFD_TIPODATOS WHERE ID=26;     
   if (v_ex=0) then
-      INSERT INTO CFD_TIPODATOS (ID,NOMBRE,TIPOSQL,VINCULADA,CATALOGTIPOCONTROL,TIPOSCONDICION,SISTEMA,FORMULASQLCAMPOSVISTA) VALUES (26,'Script','varchar(max)',0,1,'L',0,'[%Campo%]');
+      INSERT INTO CFD_TIPODATOS (ID,NOMBRE,TIPOSQL,VINCULADA,CATALOGTIPOCONTROL,TIPOSCONDICION,SISTEMA,FORMULASQLCAMPOSVISTA) VALUES (26,'Script','clob',0,1,'L',0,'[%Campo%]');
   end if;  
 
  select count(*) into v_ex FROM CFD_TIPODATOS WHERE ID=27;     

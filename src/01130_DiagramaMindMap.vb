@@ -95,7 +95,7 @@ Public Class CS_ORA11_01130_DiagramaMindMap
 declare
     v_count number;
 begin          
-    select count(*) into v_count FROM ALL_TABLES WHERE table_name = 'DIAGRAMA';    
+    select count(*) into v_count FROM USER_TABLES WHERE table_name = 'DIAGRAMA';    
     IF v_count <= 0 THEN
         execute immediate '
          CREATE TABLE Diagrama(
@@ -113,7 +113,7 @@ begin
         ';           
     END IF;  
     
-    select count(*) into v_count from all_sequences where SEQUENCE_NAME = 'DIAGRAMA_ID_SEQ';
+    select count(*) into v_count from user_sequences where SEQUENCE_NAME = 'DIAGRAMA_ID_SEQ';
     IF v_count <= 0 THEN
         execute immediate '
             create sequence Diagrama_id_seq start with 1 increment by 1
@@ -131,7 +131,7 @@ begin
         END;  
     ';  
 
-    select count(*) into v_count FROM ALL_TABLES WHERE table_name = 'DIAGRAMAELEMENTO';    
+    select count(*) into v_count FROM USER_TABLES WHERE table_name = 'DIAGRAMAELEMENTO';    
     IF v_count <= 0 THEN
         execute immediate '
          CREATE TABLE DiagramaElemento(          
@@ -149,7 +149,7 @@ begin
         ';                
     END IF;   
     
-    select count(*) into v_count from all_sequences where SEQUENCE_NAME = 'DIAGRAMAELEMENTO_ID_SEQ';
+    select count(*) into v_count from user_sequences where SEQUENCE_NAME = 'DIAGRAMAELEMENTO_ID_SEQ';
     IF v_count <= 0 THEN
         execute immediate '
              create sequence DiagramaElemento_id_seq start with 1 increment by 1
@@ -194,7 +194,7 @@ Public Class CS_ORA12_01130_DiagramaMindMap
 declare
     v_count number;
 begin          
-    select count(*) into v_count FROM ALL_TABLES WHERE table_name = 'DIAGRAMA';    
+    select count(*) into v_count FROM USER_TABLES WHERE table_name = 'DIAGRAMA';    
     IF v_count <= 0 THEN
         execute immediate '
          CREATE TABLE Diagrama(
@@ -212,7 +212,7 @@ begin
         ';           
     END IF;  
     
-    select count(*) into v_count FROM ALL_TABLES WHERE table_name = 'DIAGRAMAELEMENTO';    
+    select count(*) into v_count FROM USER_TABLES WHERE table_name = 'DIAGRAMAELEMENTO';    
     IF v_count <= 0 THEN
         execute immediate '
          CREATE TABLE DiagramaElemento(          
@@ -249,7 +249,9 @@ Public Class CS_PGSQL_01130_DiagramaMindMap
         ' duplicate.
         MyBase.New(aFv)
         scriptSQL = "
-if(select count(*) from information_schema.tables where table_schema = current_schema() and table_name = 'diagrama' <= 0) then
+DO language plpgsql $$
+BEGIN
+if(select count(*) from information_schema.tables where table_schema = current_schema() and table_name = 'diagrama') <= 0 then
 CREATE TABLE dbo.Diagrama(
 	ID SERIAL,
 	TITULO character varying(255) NOT NULL,
@@ -263,7 +265,7 @@ CREATE TABLE dbo.Diagrama(
  CONSTRAINT PK_Diagrama_id PRIMARY KEY (id)); 
 end if;
 
-if(select count(*) from information_schema.tables where table_schema = current_schema() and table_name = 'DiagramaElemento' <= 0) then
+if(select count(*) from information_schema.tables where table_schema = current_schema() and table_name = 'diagramaelemento') <= 0 then
 CREATE TABLE dbo.DiagramaElemento(
 	ID SERIAL,
 	DIAGRAMA int NOT NULL,
@@ -276,6 +278,8 @@ CREATE TABLE dbo.DiagramaElemento(
 	FACT numeric(14, 0) NOT NULL,
  CONSTRAINT PK_DiagramaElemento_id PRIMARY KEY (id)); 
 end if;
+END
+$$;
 
 DO language plpgsql $$
 BEGIN

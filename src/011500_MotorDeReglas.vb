@@ -145,7 +145,7 @@ $$;
 
 DO language plpgsql $$
 begin
-	IF (SELECT count(*) from INFORMATION_SCHEMA.columns WHERE table_schema = 'dbo' and table_name = 'usuario' 
+	IF (SELECT count(*) from INFORMATION_SCHEMA.columns WHERE table_schema = current_schema() and table_name = 'usuario' 
 		and column_name = lower('MenuFacilMostrarAlInicio')) = 0 THEN 
 			ALTER TABLE Usuario ADD MenuFacilMostrarAlInicio smallint;
 	END IF;
@@ -349,7 +349,7 @@ begin
         ';           
     END IF;  
     
-    select count(*) into v_count from all_sequences where SEQUENCE_NAME = 'REGLA_ID_SEQ';
+    select count(*) into v_count from user_sequences where SEQUENCE_NAME = 'REGLA_ID_SEQ';
     IF v_count <= 0 THEN
         execute immediate '
             create sequence Regla_id_seq start with 1 increment by 1
@@ -408,7 +408,7 @@ begin
         ';           
     END IF; 
     
-    select count(*) into v_count from all_sequences where SEQUENCE_NAME = 'REGLA_CONDICION_ID_SEQ';  
+    select count(*) into v_count from user_sequences where SEQUENCE_NAME = 'REGLA_CONDICION_ID_SEQ';  
     IF v_count <= 0 THEN
         execute immediate '
             create sequence REGLA_CONDICION_id_seq start with 1 increment by 1
@@ -468,7 +468,7 @@ begin
         ';           
     END IF;  
     
-    select count(*) into v_count from all_sequences where SEQUENCE_NAME = 'REGLA_VERSION_ID_SEQ';
+    select count(*) into v_count from user_sequences where SEQUENCE_NAME = 'REGLA_VERSION_ID_SEQ';
     IF v_count <= 0 THEN
         execute immediate '
             create sequence regla_version_id_seq start with 1 increment by 1

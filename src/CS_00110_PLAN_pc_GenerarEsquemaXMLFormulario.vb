@@ -232,7 +232,7 @@ INTO @campo
                                         tipo
                                 FROM    CATALOGFORMULARIODESIGNER
                                 WHERE   Nombre = @Formulario )
-                AND id > 1000
+                AND id >= 1000
                 
 -- Tipos de dato básicos que tienen propiedades
        INSERT  INTO @Tb ( Tag,Parent,[Form!1!Grupo],[Form!1!AuxY],[Form!1!AuxX],[Form!1!ID],[TipoCampo!10!Id])

@@ -202,8 +202,8 @@ BEGIN
 	    [contrato] [INT] NULL,
 		[area] [INT] NULL,
 		[puesto] [INT] NULL,
-		[remote_host] [VARCHAR](20) NULL,
-		[remote_addr] [VARCHAR](20) NULL
+		[remote_host] [VARCHAR](50) NULL,
+		[remote_addr] [VARCHAR](50) NULL
 END
 IF NOT EXISTS(SELECT * FROM sys.columns WHERE Name = 'remote_user' AND Object_ID = Object_ID('HistorialLoginUsuario'))
 BEGIN

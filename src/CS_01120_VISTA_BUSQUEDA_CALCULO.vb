@@ -387,7 +387,7 @@ SELECT  'N/A' ,
         '' ,
         'SQLACCESOFORMULARIO' ,
         'REPOSITORIOELEMENTO',
-		'REP' + CAST(Id AS VARCHAR(10)) + '|SQLACCESO',
+		'REPELEM' + CAST(Id AS VARCHAR(10)) + '|SQLACCESO',
 		'repositorioelemento.dselementos',
 		CAST(Id AS VARCHAR(10))
 FROM    dbo.REPOSITORIOELEMENTO

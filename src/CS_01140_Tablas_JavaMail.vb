@@ -78,13 +78,13 @@ Public Class CS_01140_Tablas_JavaMail
 "	    ) ON [PRIMARY] TEXTIMAGE_ON [PRIMARY]" & vbCrLf & _
 "      " & vbCrLf & _
 "        IF (dbo.ExistsColumn('eMail','eMailCuentasCorreo')=0)" & vbCrLf & _
-"        ALTER TABLE [eMail] ADD [eMailCuentasCorreo] [int] NOT NULL" & vbCrLf & _
+"        ALTER TABLE [eMail] ADD [eMailCuentasCorreo] [int] NULL" & vbCrLf & _
 "        [%GO%]" & vbCrLf & _
 "		IF (dbo.ExistsColumn('eMail','correoSaliente')=0)" & vbCrLf & _
 "        ALTER TABLE [eMail] ADD [correoSaliente] [bit] NOT NULL" & vbCrLf & _
 "        [%GO%]" & vbCrLf & _
 "		IF (dbo.ExistsColumn('eMail','asunto')=0)" & vbCrLf & _
-"        ALTER TABLE [eMail] ADD [asunto] [varchar](2000) NOT NULL" & vbCrLf & _
+"        ALTER TABLE [eMail] ADD [asunto] [varchar](2000) NULL" & vbCrLf & _
 "        [%GO%]" & vbCrLf & _
 "        IF (dbo.ExistsColumn('eMail','mensaje')=0)" & vbCrLf & _
 "        ALTER TABLE [eMail] ADD [mensaje] [text] NULL" & vbCrLf & _
@@ -858,7 +858,7 @@ Public Class CS_01140_Tablas_JavaMail
 "		CREATE TABLE [dbo].[eMailConfigCluster](" & vbCrLf & _
 "			[id] [int] IDENTITY(1,1) NOT NULL," & vbCrLf & _
 "			[nombre_maquina] [varchar](50) NOT NULL," & vbCrLf & _
-"			[ip] [varchar](12) NULL," & vbCrLf & _
+"			[ip] [varchar](15) NULL," & vbCrLf & _
 "			[activo] [bit] NULL," & vbCrLf & _
 "			[fecha_activo] [datetime] NULL," & vbCrLf & _
 "			[fecha_control_actividad] [datetime] NULL," & vbCrLf & _
@@ -870,7 +870,7 @@ Public Class CS_01140_Tablas_JavaMail
 "        ALTER TABLE [eMailConfigCluster] ADD [nombre_maquina] [varchar](50) NOT NULL" & vbCrLf & _
 "        [%GO%]" & vbCrLf & _
 "        IF (dbo.ExistsColumn('eMailConfigCluster','ip')=0)" & vbCrLf & _
-"        ALTER TABLE [eMailConfigCluster] ADD [ip] [varchar](12) NULL" & vbCrLf & _
+"        ALTER TABLE [eMailConfigCluster] ADD [ip] [varchar](15) NULL" & vbCrLf & _
 "        [%GO%]" & vbCrLf & _
 "        IF (dbo.ExistsColumn('eMailConfigCluster','activo')=0)" & vbCrLf & _
 "        ALTER TABLE [eMailConfigCluster] ADD [activo] [bit] NULL" & vbCrLf & _

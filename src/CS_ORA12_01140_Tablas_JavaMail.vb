@@ -55,7 +55,7 @@ Public Class CS_ORA12_01140_Tablas_JavaMail
         BEGIN       
             select count(*) into v_ex from USER_TAB_COLUMNS where table_name = upper('eMail') and column_name = upper('eMailCuentasCorreo');
             IF (v_ex = 0) then
-                execute immediate 'ALTER TABLE eMail ADD eMailCuentasCorreo number(10) NOT NULL';
+                execute immediate 'ALTER TABLE eMail ADD eMailCuentasCorreo number(10) NULL';
             end if;   
             
             select count(*) into v_ex from USER_TAB_COLUMNS where table_name = upper('eMail') and column_name = upper('correoSaliente');
@@ -65,7 +65,7 @@ Public Class CS_ORA12_01140_Tablas_JavaMail
             
             select count(*) into v_ex from USER_TAB_COLUMNS where table_name = upper('eMail') and column_name = upper('asunto');
             IF (v_ex = 0) then
-                execute immediate 'ALTER TABLE eMail ADD asunto varchar2(2000) NOT NULL';
+                execute immediate 'ALTER TABLE eMail ADD asunto varchar2(2000) NULL';
             end if; 
             
             select count(*) into v_ex from USER_TAB_COLUMNS where table_name = upper('eMail') and column_name = upper('mensaje');
@@ -103,9 +103,9 @@ Public Class CS_ORA12_01140_Tablas_JavaMail
                 execute immediate 'ALTER TABLE eMail ADD eMailTipoReunion number(10) NULL';
             end if;  
             
-            select count(*) into v_ex from USER_TAB_COLUMNS where table_name = upper('eMail') and column_name = upper('uid');
+            select count(*) into v_ex from USER_TAB_COLUMNS where table_name = upper('eMail') and upper(column_name) = upper('uid');
             IF (v_ex = 0) then
-                execute immediate 'ALTER TABLE eMail ADD ""UID"" varchar2(255) NULL';
+                execute immediate 'ALTER TABLE eMail ADD ""uid"" varchar2(255) NULL';
             end if;  
             
             select count(*) into v_ex from USER_TAB_COLUMNS where table_name = upper('eMail') and column_name = upper('reintentos');
@@ -1284,7 +1284,7 @@ Public Class CS_ORA12_01140_Tablas_JavaMail
                 execute immediate 'CREATE TABLE eMailConfigCluster(
                                         id number(10) GENERATED ALWAYS as IDENTITY START with 1 INCREMENT by 1 NOT NULL,
                                         nombre_maquina varchar2(50) NOT NULL,
-                                        ip varchar2(12) NULL,
+                                        ip varchar2(15) NULL,
                                         activo number(1) NULL,
                                         fecha_activo timestamp(3) NULL,
                                         fecha_control_actividad timestamp(3) NULL,
@@ -1304,7 +1304,7 @@ Public Class CS_ORA12_01140_Tablas_JavaMail
             
             select count(*) into v_ex from USER_TAB_COLUMNS where table_name = upper('eMailConfigCluster') and column_name = upper('ip');
             IF (v_ex = 0) then
-                execute immediate 'ALTER TABLE eMailConfigCluster ADD ip varchar2(12) NULL';
+                execute immediate 'ALTER TABLE eMailConfigCluster ADD ip varchar2(15) NULL';
             end if;
             
             select count(*) into v_ex from USER_TAB_COLUMNS where table_name = upper('eMailConfigCluster') and column_name = upper('activo');

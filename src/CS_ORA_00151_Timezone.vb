@@ -23,12 +23,12 @@ Public Class CS_ORA_00151_Timezone
 DECLARE
   v_ex number := 0;  
 BEGIN
-  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='USUARIO' and column_name='TIMEZONE';     
+  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='USUARIO' and column_name='TIMEZONE';     
   if (v_ex=0) then
       execute immediate 'ALTER TABLE USUARIO ADD (TIMEZONE VARCHAR2(255))';
   end if;
   
-  Select count(*) into v_ex FROM ALL_TABLES WHERE TABLE_NAME='CATALOGTIMEZONE' ;     
+  Select count(*) into v_ex FROM USER_TABLES WHERE TABLE_NAME='CATALOGTIMEZONE' ;     
   if (v_ex=0) then
       execute immediate '
       CREATE TABLE CATALOGTIMEZONE (
@@ -41,9 +41,9 @@ BEGIN
       CONSTRAINT PK_CATALOG_TIMEZONE PRIMARY KEY (ID))  ';
   end if;  
  
-  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='CATALOGTIMEZONE' and column_name='FAVORITO';     
+  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='CATALOGTIMEZONE' and column_name='FAVORITO';     
   if (v_ex=0) then
-      execute immediate 'ALTER TABLE CATALOGTIMEZONE ADD (FAVORITO VARCHAR2(255))';
+      execute immediate 'ALTER TABLE CATALOGTIMEZONE ADD (FAVORITO NUMBER(1,0))';
   end if;
 
 END;

@@ -279,7 +279,7 @@ UNION ALL
 SELECT 'N/A', TO_CHAR(id), 'Elemento Repositorio',
     '' AS CALCULO_VARCHAR, SQLAccesoFormulario, 
     'SQLACCESOFORMULARIO', 'REPOSITORIOELEMENTO',
-    'REP' || TO_CHAR(Id) || '|SQLACCESO',
+    'REPELEM' || TO_CHAR(Id) || '|SQLACCESO',
     'repositorioelemento.dselementos',
     TO_CHAR(Id)
 FROM REPOSITORIOELEMENTO

@@ -18,27 +18,27 @@ Public Class CS_ORA_01160_AutenticacionPlan
 DECLARE
   v_ex number := 0;  
 BEGIN
-  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='USUARIO' and column_name='CAMBIARPASSWORD';     
+  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='USUARIO' and column_name='CAMBIARPASSWORD';     
   if (v_ex=0) then
       execute immediate 'ALTER TABLE USUARIO ADD (CAMBIARPASSWORD NUMBER(5,0))';
   end if;
   
-  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='USUARIO' and column_name='CADUCIDADPASSWORD';     
+  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='USUARIO' and column_name='CADUCIDADPASSWORD';     
   if (v_ex=0) then
       execute immediate 'ALTER TABLE USUARIO ADD (CADUCIDADPASSWORD NUMBER(10,0))';
   end if;
   
-  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='USUARIO' and column_name='CONTFALLOS';     
+  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='USUARIO' and column_name='CONTFALLOS';     
   if (v_ex=0) then
       execute immediate 'ALTER TABLE USUARIO ADD (CONTFALLOS NUMBER(10,0))';
   end if;
   
-  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='USUARIO' and column_name='FECHADESBLOQUEO';     
+  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='USUARIO' and column_name='FECHADESBLOQUEO';     
   if (v_ex=0) then
       execute immediate 'ALTER TABLE USUARIO ADD (FECHADESBLOQUEO NUMBER(12,0))';
   end if;
   
-  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='USUARIO' and column_name='BLOQUEADO';     
+  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='USUARIO' and column_name='BLOQUEADO';     
   if (v_ex=0) then
       execute immediate 'ALTER TABLE USUARIO ADD (BLOQUEADO NUMBER(5,0))';
   end if;  

@@ -279,7 +279,7 @@ UNION ALL
 SELECT 'N/A', CAST(id AS character varying(10)), 'Elemento Repositorio',
     '' AS CALCULO_VARCHAR, SQLAccesoFormulario, 
     'SQLACCESOFORMULARIO', 'REPOSITORIOELEMENTO',
-    'REP' || CAST(Id AS character varying(10)) || '|SQLACCESO',
+    'REPELEM' || CAST(Id AS character varying(10)) || '|SQLACCESO',
     'repositorioelemento.dselementos',
     CAST(Id AS character varying(10))
 FROM REPOSITORIOELEMENTO

@@ -46,7 +46,7 @@ Public Class CS_PGSQL_01140_Tablas_JavaMail
 		BEGIN
 		
         IF (ExistsColumn('email','emailcuentascorreo')=0) THEN 
-        ALTER TABLE email ADD emailcuentascorreo int NOT NULL;
+        ALTER TABLE email ADD emailcuentascorreo int NULL;
 		END IF;
         
 		IF (ExistsColumn('email','correosaliente')=0) THEN
@@ -54,7 +54,7 @@ Public Class CS_PGSQL_01140_Tablas_JavaMail
 		END IF;
         
 		IF (ExistsColumn('email','asunto')=0) THEN
-        ALTER TABLE email ADD asunto varchar(2000) NOT NULL;
+        ALTER TABLE email ADD asunto varchar(2000) NULL;
 		END IF;
         
         IF (ExistsColumn('email','mensaje')=0) THEN
@@ -977,7 +977,7 @@ Public Class CS_PGSQL_01140_Tablas_JavaMail
 		CREATE TABLE IF NOT EXISTS emailConfigCluster(
 			id SERIAL,
 			nombre_maquina varchar(50) NOT NULL,
-			ip varchar(12) NULL,
+			ip varchar(15) NULL,
 			activo boolean NULL,
 			fecha_activo timestamp(3) NULL,
 			fecha_control_actividad timestamp(3) NULL,
@@ -992,7 +992,7 @@ Public Class CS_PGSQL_01140_Tablas_JavaMail
 		END IF;
         
         IF (ExistsColumn('emailConfigCluster','ip')=0) THEN
-        ALTER TABLE emailConfigCluster ADD ip varchar(12) NULL;
+        ALTER TABLE emailConfigCluster ADD ip varchar(15) NULL;
 		END IF;
         
         IF (ExistsColumn('emailConfigCluster','activo')=0) THEN

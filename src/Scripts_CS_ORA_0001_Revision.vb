@@ -23,7 +23,7 @@ Public Class CS_ORA_0001_Revision
               "|C*WF_PROCESO*FECHAHORAINIFASEACTUAL" & _
               "|C*WF_HISTORIALPROCESO*SEMAFORO"
 
-        ' One anonymous PL/SQL block. Each column is looked up in all_TAB_COLS before it is added,
+        ' One anonymous PL/SQL block. Each column is looked up in user_TAB_COLS before it is added,
         ' so a second run skips existing columns instead of raising ORA-01430. DDL needs execute
         ' immediate inside PL/SQL, and each ALTER commits on its own. If one fails, the earlier
         ' additions stay and the later ones are not attempted.
@@ -31,92 +31,92 @@ Public Class CS_ORA_0001_Revision
         "DECLARE" & vbCrLf & _
         "  v_ex number := 0;  " & vbCrLf & _
         "BEGIN" & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTPROCESO' and column_name='TIPO_ROL_DELEGAR';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTPROCESO' and column_name='TIPO_ROL_DELEGAR';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTPROCESO ADD (TIPO_ROL_DELEGAR NUMBER(10,0))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTFASE' and column_name='MODOVALIDACION';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTFASE' and column_name='MODOVALIDACION';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTFASE ADD (MODOVALIDACION NUMBER(10,0))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTFASE' and column_name='MOMENTOVALIDACION';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTFASE' and column_name='MOMENTOVALIDACION';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTFASE ADD (MOMENTOVALIDACION NUMBER(10,0))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTFASE' and column_name='TIPO_ROL_DELEGAR';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTFASE' and column_name='TIPO_ROL_DELEGAR';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTFASE ADD (TIPO_ROL_DELEGAR NUMBER(10,0))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTFASE' and column_name='CONDIFERENCIAS';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTFASE' and column_name='CONDIFERENCIAS';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTFASE ADD (CONDIFERENCIAS NUMBER(10,0))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTRESPUESTA' and column_name='MSJCONFIRM';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTRESPUESTA' and column_name='MSJCONFIRM';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTRESPUESTA ADD (MSJCONFIRM VARCHAR2(500))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTRESPUESTA' and column_name='MSJAYUDA';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTRESPUESTA' and column_name='MSJAYUDA';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTRESPUESTA ADD (MSJAYUDA VARCHAR2(500))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTRESPUESTA' and column_name='MSJOK';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTRESPUESTA' and column_name='MSJOK';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTRESPUESTA ADD (MSJOK VARCHAR2(500))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTRESPUESTA' and column_name='MODOAVANCE';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTRESPUESTA' and column_name='MODOAVANCE';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTRESPUESTA ADD (MODOAVANCE NUMBER(10,0))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTRESPUESTA' and column_name='SQLAVANCE';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTRESPUESTA' and column_name='SQLAVANCE';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTRESPUESTA ADD (SQLAVANCE CLOB)';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTPROCESOBOTON' and column_name='TITULO';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTPROCESOBOTON' and column_name='TITULO';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTPROCESOBOTON ADD (TITULO VARCHAR2(50))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTPROCESOBOTON' and column_name='SECCION';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTPROCESOBOTON' and column_name='SECCION';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTPROCESOBOTON ADD (SECCION NUMBER(10,0))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_CTPROCESOBOTON' and column_name='MSJCONFIRM';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_CTPROCESOBOTON' and column_name='MSJCONFIRM';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_CTPROCESOBOTON ADD (MSJCONFIRM VARCHAR2(500))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='CFD_TIPODATOS' and column_name='VALORESFIJOS';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='CFD_TIPODATOS' and column_name='VALORESFIJOS';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE CFD_TIPODATOS ADD (VALORESFIJOS NUMBER(10,0))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='REPOSITORIO' and column_name='MODO';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='REPOSITORIO' and column_name='MODO';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE REPOSITORIO ADD (MODO NUMBER(10,0))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         "  " & vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='REPOSITORIO' and column_name='GRUPO';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='REPOSITORIO' and column_name='GRUPO';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE REPOSITORIO ADD (GRUPO NUMBER(10,0))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_PROCESO' and column_name='FECHAHORAINIFASEACTUAL';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_PROCESO' and column_name='FECHAHORAINIFASEACTUAL';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_PROCESO ADD (FECHAHORAINIFASEACTUAL CHAR(12))';" & vbCrLf & _
         "  end if;" & vbCrLf & _
         vbCrLf & _
-        "  Select count(*) into v_ex FROM all_TAB_COLS WHERE table_name='WF_HISTORIALPROCESO' and column_name='SEMAFORO';     " & vbCrLf & _
+        "  Select count(*) into v_ex FROM user_TAB_COLS WHERE table_name='WF_HISTORIALPROCESO' and column_name='SEMAFORO';     " & vbCrLf & _
         "  if (v_ex=0) then" & vbCrLf & _
         "      execute immediate 'ALTER TABLE WF_HISTORIALPROCESO ADD (SEMAFORO NUMBER(10,0))';" & vbCrLf & _
         "  end if;  " & vbCrLf & _

@@ -279,7 +279,7 @@ Public Class cAppCSS
     Public Const TableRowDisabled As String = " PWTableRowDisabled "
 
     Public Const TableHeaderPRINT As String = " PWTableHeader print " 'Para  impresión
-    Public Const TableRowPRINT As String = " PWTrableRow print "   'Para impresion
+    Public Const TableRowPRINT As String = " PWTableRow print "   'Para impresion
 
     Public Const TableHeaderPrimervistazo As String = " PWTableHeader primerVistazo "
     Public Const TableRowPrimervistazo As String = " PWTableRow primerVistazo "

@@ -39,11 +39,11 @@ vbTab & "\$F.getValue('[%PLANCAMPO%]')" & vbCrLf
     "snippet PLAN.Function.formatStrDate" & vbCrLf &
     vbTab & "\$sys.formatStrDate(${1:< \$Dt >}, ${2:<'yyyyMMdd[HHmmss]'>}) //Devuelve string" & vbCrLf &
     "snippet PLAN.Function.getDate(String)" & vbCrLf &
-    vbTab & "\$sys.getDate(${1:<'[yyyyMMddHHmmss]'>}) //Devuelve $Dt" & vbCrLf &
+    vbTab & "\$sys.getDate(${1:<'[yyyyMMddHHmmss]'>}) //Devuelve \$Dt" & vbCrLf &
     "snippet PLAN.Function.getDate(Int)" & vbCrLf &
-    vbTab & "\$sys.getDate(${1:<[yyyyMMddHHmmss]>}) //Devuelte $Dt" & vbCrLf &
+    vbTab & "\$sys.getDate(${1:<[yyyyMMddHHmmss]>}) //Devuelte \$Dt" & vbCrLf &
     "snippet PLAN.Function.getCurrentDate()" & vbCrLf &
-    vbTab & "\$sys.getCurrentDate() //Devuelve $Dt" & vbCrLf &
+    vbTab & "\$sys.getCurrentDate() //Devuelve \$Dt" & vbCrLf &
     "snippet PLAN.Function.getOption('Key')" & vbCrLf &
     vbTab & "\$sys.getOption(${1:<Key>}) //Devuelve String" & vbCrLf &
     "snippet PLAN.Function.getOption('Key','AltValue')" & vbCrLf &
@@ -51,7 +51,7 @@ vbTab & "\$F.getValue('[%PLANCAMPO%]')" & vbCrLf
     "snippet PLAN.Function.translate('String')" & vbCrLf &
     vbTab & "\$sys.translate(${1:<'String'>}) //Devuelve string" & vbCrLf &
     "snippet PLAN.Function.language('es')" & vbCrLf &
-    vbTab & "\$sys.language(${1:<'es'>}) //Devuelve objeto $language" & vbCrLf &
+    vbTab & "\$sys.language(${1:<'es'>}) //Devuelve objeto \$language" & vbCrLf &
     "snippet PLAN.Function.language('es').translate('String') As String" & vbCrLf &
     vbTab & "\$sys.language(${1:<'es'>}).translate(${2:<'String'>}) //Devuelve String" & vbCrLf &
     "snippet PLAN.Function.language('es').Set(String key, String value)" & vbCrLf &
@@ -111,13 +111,13 @@ vbTab & "\$F.getValue('[%PLANCAMPO%]')" & vbCrLf
             ' constant have to be repeated here.
             Dim sValue As String = "snippet PLAN.Function.formatNumDate" & vbCrLf & vbTab & "\$sys.formatNumDate(${1:<Date>}, ${2:\<'yyyyMMdd[HHmmss]'>}) //Devuelve long" & vbCrLf &
             "snippet PLAN.Function.formatStrDate" & vbCrLf & vbTab & "\$sys.formatStrDate(${1:< \$Dt >}, ${2:<'yyyyMMdd[HHmmss]'>}) //Devuelve string" & vbCrLf &
-            "snippet PLAN.Function.getDate(String)" & vbCrLf & vbTab & "\$sys.getDate(${1:<'[yyyyMMddHHmmss]'>}) //Devuelve $Dt" & vbCrLf &
-            "snippet PLAN.Function.getDate(Int)" & vbCrLf & vbTab & "\$sys.getDate(${1:<[yyyyMMddHHmmss]>}) //Devuelte $Dt" & vbCrLf &
-            "snippet PLAN.Function.getCurrentDate()" & vbCrLf & vbTab & "\$sys.getCurrentDate() //Devuelve $Dt" & vbCrLf &
+            "snippet PLAN.Function.getDate(String)" & vbCrLf & vbTab & "\$sys.getDate(${1:<'[yyyyMMddHHmmss]'>}) //Devuelve \$Dt" & vbCrLf &
+            "snippet PLAN.Function.getDate(Int)" & vbCrLf & vbTab & "\$sys.getDate(${1:<[yyyyMMddHHmmss]>}) //Devuelte \$Dt" & vbCrLf &
+            "snippet PLAN.Function.getCurrentDate()" & vbCrLf & vbTab & "\$sys.getCurrentDate() //Devuelve \$Dt" & vbCrLf &
             "snippet PLAN.Function.getOption('Key')" & vbCrLf & vbTab & "\$sys.getOption(${1:<Key>}) //Devuelve String" & vbCrLf &
             "snippet PLAN.Function.getOption('Key','AltValue')" & vbCrLf & vbTab & "\$sys.getOption(${1:<'Key'>}, ${2:<'AltValue'>}) //Devuelve string" & vbCrLf &
             "snippet PLAN.Function.translate('String')" & vbCrLf & vbTab & "\$sys.translate(${1:<'String'>}) //Devuelve string" & vbCrLf &
-            "snippet PLAN.Function.language('es')" & vbCrLf & vbTab & "\$sys.language(${1:<'es'>}) //Devuelve objeto $language" & vbCrLf &
+            "snippet PLAN.Function.language('es')" & vbCrLf & vbTab & "\$sys.language(${1:<'es'>}) //Devuelve objeto \$language" & vbCrLf &
             "snippet PLAN.Function.language('es').translate('String') As String" & vbCrLf & vbTab & "\$sys.language(${1:<'es'>}).translate(${2:<'String'>}) //Devuelve String" & vbCrLf &
             "snippet PLAN.Function.language('es').Set(String key, String value)" & vbCrLf & vbTab & "\$sys.language(${1:<'es'>}).set(${2:<'key'>}, ${3:<'value'>}) //Devuelve String" & vbCrLf &
             "snippet PLAN.USER.idContrato" & vbCrLf & vbTab & "\$sys.contract" & vbCrLf &
