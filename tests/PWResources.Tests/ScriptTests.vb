@@ -25,6 +25,26 @@ Public Class ScriptTests
         Assert.Equal("1", prueba.Leer("SELECT string_agg(n::text, ',') FROM lotes"))
     End Sub
 
+    ''' <summary>
+    ''' PostgreSQL scripts run, and run again, on tables in the default schema and on the
+    ''' application's dbo schema, and leave what the pages use.
+    ''' </summary>
+    <Fact>
+    Sub Execute_PostgreSQL_se_puede_repetir()
+        Dim bd = New BDPrueba().BD("postgresql")
+        Dim Mensaje As String = String.Empty
+        Dim Lote As String = New CS_PGSQL_01110_P2P(0).scriptSQL.Split("[%GO%]").Single(Function(l) l.Contains("MenuFacilMostrarAlInicio"))
+        Assert.True(New cScript(0) With {.scriptSQL = Lote & "[%GO%]" & Lote}.Execute(bd, Mensaje), Mensaje)
+        bd.EjecutarComando("CREATE SCHEMA dbo; SET search_path TO dbo; CREATE TABLE CATALOGFORMULARIOTIPODATOS (Id int, Nombre varchar, TipoSql varchar,
+            Vinculada int, TipoPGS varchar, NbTabla varchar, NbCampoId varchar, NbCampoTitulo varchar, SqlInit varchar, CatalogTipoControl int, Padre int,
+            SqlInitHijo varchar, SqlLeerRegistro varchar, TiposCondicion varchar, Sistema int, FormulaSqlCamposVista varchar, Valoresfijos varchar)")
+        For Each s As cScript In {New CS_PGSQL_00000_Exists(0), New CS_PGSQL_01130_DiagramaMindMap(0), New CS_PGSQL_01130_DiagramaMindMap(0), New CS_PGSQL_01140_Tablas_JavaMail(0)}
+            Assert.True(s.Execute(bd, Mensaje), s.Nombre & ": " & Mensaje)
+        Next
+        Assert.True(New CS_PGSQL_01130_DiagramaMindMap(0).exists(bd))
+        bd.EjecutarComando("INSERT INTO emailConfigCluster (nombre_maquina, ip) VALUES ('nodo', '192.168.100.200')")
+    End Sub
+
     <Theory>
     <InlineData("T*T1|V*V1|F*F1|P*P1|C*T1*A,B", True)>
     <InlineData("T*V1", False)>
