@@ -186,14 +186,14 @@ Public Class CS_011500_MotorDeReglas
         Check = "T*REGLA|T*REGLA_APLICACION|T*REGLA_CONDICION|T*REGLA_GRUPO|T*REGLA_ORIGENDEDATOS|T*REGLA_VERSION"
 
 
-        ' ReGlA, ReGlA_CoNDiCiOn and ReGlA_VeRsIoN generate Id through IDENTITY. ReGlA_GrUpO and
-        ' ReGlA_OrIgEnDeDaToS do not, so callers must supply unique ids. FILLFACTOR = 80 leaves
+        ' REGLA, REGLA_CONDICION and REGLA_VERSION generate Id through IDENTITY. REGLA_GRUPO and
+        ' REGLA_ORIGENDEDATOS do not, so callers must supply unique ids. FILLFACTOR = 80 leaves
         ' about 20% free space on each index page. STATISTICS_NORECOMPUTE = ON turns off automatic
         ' statistics updates for these keys.
         scriptSQL = _
 "
-IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='ReGlA')
-CREATE TABLE [dbo].[ReGlA](
+IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='REGLA')
+CREATE TABLE [dbo].[REGLA](
 	[Id] [int] IDENTITY(1,1) NOT NULL,
 	[Nombre] [varchar](50) NOT NULL,
 	[TipoRegla] [int] NOT NULL,
@@ -213,8 +213,8 @@ CREATE TABLE [dbo].[ReGlA](
 ) ON [PRIMARY] TEXTIMAGE_ON [PRIMARY]
 [%GO%]
 
-IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='ReGlA_ApLiCaCiOn')
-CREATE TABLE [dbo].[ReGlA_ApLiCaCiOn](
+IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='REGLA_APLICACION')
+CREATE TABLE [dbo].[REGLA_APLICACION](
 	[IDRegla] [int] NOT NULL,
 	[IDElemento] [int] NOT NULL,
 	[Descripcion] [varchar](1000) NULL,
@@ -225,8 +225,8 @@ CREATE TABLE [dbo].[ReGlA_ApLiCaCiOn](
 ) ON [PRIMARY]
 [%GO%]
 
-IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='ReGlA_CoNDiCiOn')
-CREATE TABLE [dbo].[ReGlA_CoNDiCiOn](
+IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='REGLA_CONDICION')
+CREATE TABLE [dbo].[REGLA_CONDICION](
 	[Id] [int] IDENTITY(1,1) NOT NULL,
 	[IDReglaVersion] [int] NOT NULL,
 	[Descripcion] [varchar](1000) NULL,
@@ -250,31 +250,31 @@ CREATE TABLE [dbo].[ReGlA_CoNDiCiOn](
 ) ON [PRIMARY] TEXTIMAGE_ON [PRIMARY]
 [%GO%]
 
-IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='ReGlA_GrUpO')
-CREATE TABLE [dbo].[ReGlA_GrUpO](
+IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='REGLA_GRUPO')
+CREATE TABLE [dbo].[REGLA_GRUPO](
 	[Id] [int] NOT NULL,
 	[Nombre] [varchar](255) NULL,
 	[Orden] [int] NULL,
- CONSTRAINT [PK_ReGlA_GrUpO] PRIMARY KEY CLUSTERED 
+ CONSTRAINT [PK_REGLA_GRUPO] PRIMARY KEY CLUSTERED 
 ([Id] ASC)WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = ON, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON, FILLFACTOR = 80) ON [PRIMARY]
 ) ON [PRIMARY]
 [%GO%]
 
-IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='ReGlA_OrIgEnDeDaToS')
-CREATE TABLE [dbo].[ReGlA_OrIgEnDeDaToS](
+IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='REGLA_ORIGENDEDATOS')
+CREATE TABLE [dbo].[REGLA_ORIGENDEDATOS](
 	[id] [int] NOT NULL,
 	[Titulo] [varchar](100) NULL,
 	[Tipo] [int] NOT NULL,
 	[Proceso] [int] NOT NULL,
 	[Nombre] [varchar](500) NOT NULL,
 	[NbColumn] [varchar](255) NULL,
- CONSTRAINT [PK_ReGlA_OrIgEnDeDaToS] PRIMARY KEY CLUSTERED 
+ CONSTRAINT [PK_REGLA_ORIGENDEDATOS] PRIMARY KEY CLUSTERED 
 ([id] ASC)WITH (PAD_INDEX = OFF, STATISTICS_NORECOMPUTE = ON, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS = ON, ALLOW_PAGE_LOCKS = ON, FILLFACTOR = 80) ON [PRIMARY]
 ) ON [PRIMARY]
 [%GO%]
 
-IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='ReGlA_VeRsIoN')
-CREATE TABLE [dbo].[ReGlA_VeRsIoN](
+IF NOT EXISTS (SELECT * FROM sysobjects WHERE (type='U' or type='V')  AND name='REGLA_VERSION')
+CREATE TABLE [dbo].[REGLA_VERSION](
 	[ID] [int] IDENTITY(1,1) NOT NULL,
 	[IDRegla] [int] NOT NULL,
 	[Nombre] [varchar](255) NULL,
@@ -370,7 +370,7 @@ begin
     select count(*) into v_count FROM USER_TAB_COLUMNS WHERE table_name = 'REGLA_APLICACION' AND ROWNUM <= 1;       
     IF v_count <= 0 THEN
         execute immediate '            
-            CREATE TABLE ReGlA_ApLiCaCiOn(
+            CREATE TABLE REGLA_APLICACION(
                 IDRegla number(10) NOT NULL,
                 IDElemento number(10) NOT NULL,
                 Descripcion varchar2(1000) NULL,
@@ -384,7 +384,7 @@ begin
     select count(*) into v_count FROM USER_TAB_COLUMNS WHERE table_name = 'REGLA_CONDICION' AND ROWNUM <= 1;       
     IF v_count <= 0 THEN
         execute immediate '            
-            CREATE TABLE ReGlA_CoNDiCiOn(
+            CREATE TABLE REGLA_CONDICION(
                 Id number(10) NOT NULL,
                 IDReglaVersion number(10) NOT NULL,
                 Descripcion varchar2(1000) NULL,
@@ -429,11 +429,11 @@ begin
     select count(*) into v_count FROM USER_TAB_COLUMNS WHERE table_name = 'REGLA_GRUPO' AND ROWNUM <= 1;    
     IF v_count <= 0 THEN
         execute immediate '            
-            CREATE TABLE ReGlA_GrUpO(
+            CREATE TABLE REGLA_GRUPO(
                 Id number(10) NOT NULL,
                 Nombre varchar2(255) NULL,
                 Orden number(10) NULL,
-                CONSTRAINT PK_ReGlA_GrUpO PRIMARY KEY (Id) 
+                CONSTRAINT PK_REGLA_GRUPO PRIMARY KEY (Id) 
             )
         ';           
     END IF;  
@@ -441,14 +441,14 @@ begin
     select count(*) into v_count FROM USER_TAB_COLUMNS WHERE table_name = 'REGLA_ORIGENDEDATOS' AND ROWNUM <= 1;    
     IF v_count <= 0 THEN
         execute immediate '            
-            CREATE TABLE ReGlA_OrIgEnDeDaToS(
+            CREATE TABLE REGLA_ORIGENDEDATOS(
                 id number(10) NOT NULL,
                 Titulo varchar2(100) NULL,
                 Tipo number(10) NOT NULL,
                 Proceso number(10) NOT NULL,
                 Nombre varchar2(500) NOT NULL,
                 NbColumn varchar2(255) NULL,
-                CONSTRAINT PK_ReGlA_OrIgEnDeDaToS PRIMARY KEY (id) 
+                CONSTRAINT PK_REGLA_ORIGENDEDATOS PRIMARY KEY (id) 
             )
         ';           
     END IF;  
@@ -456,7 +456,7 @@ begin
     select count(*) into v_count FROM USER_TAB_COLUMNS WHERE table_name = 'REGLA_VERSION' AND ROWNUM <= 1;    
     IF v_count <= 0 THEN
         execute immediate '            
-            CREATE TABLE ReGlA_VeRsIoN(
+            CREATE TABLE REGLA_VERSION(
                 ID number(10) NOT NULL,
                 IDRegla number(10) NOT NULL,
                 Nombre varchar2(255) NULL,
