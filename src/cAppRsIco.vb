@@ -45,19 +45,11 @@ Public Class cAppRsIco
     Public Const Actualizar_Valores_Estaticos As String = "actualizar_valores_estaticos.gif"
     Public Const Actualizar_Valores_Estaticos_hover As String = "actualizar_valores_estaticos_hover.gif"
 
-    Private Shared _ico_Down_Disabled As String
     ''' <summary>
     ''' Unlike the constants, this is read at run time. It is Shared, so one value serves every page
     ''' and request in the application domain, and it stays Nothing until some code sets it.
     ''' </summary>
     Public Shared Property Ico_Down_Disabled As String
-        Get
-            Return _ico_Down_Disabled
-        End Get
-        Set(value As String)
-            _ico_Down_Disabled = value
-        End Set
-    End Property
 
 
 #End Region

@@ -8,14 +8,6 @@
 Public Class cAppTxt
 
     ''' <summary>
-    ''' Empty constructor. Every member is a Const reached through the type name, such as
-    ''' cAppTxt.Aceptar, so no instance is needed to read any text.
-    ''' </summary>
-    Public Sub New()
-    End Sub
-
-
-    ''' <summary>
     ''' This is the only ErrorAjax value without the marker, and it is in English. It is not
     ''' flagged for translation, so its exact text is the same in every culture.
     ''' </summary>
