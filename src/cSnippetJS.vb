@@ -107,24 +107,7 @@ vbTab & "\$F.getValue('[%PLANCAMPO%]')" & vbCrLf
     ''' </summary>
     Public Shared ReadOnly Property GetSnippetScope(ByVal CargarCte As Boolean, ByVal CargarForms As Boolean, ByVal CargarFunc As Boolean) As String
         Get
-            ' Copies SnippetFunctions followed by SnippetUser word for word, so edits to either
-            ' constant have to be repeated here.
-            Dim sValue As String = "snippet PLAN.Function.formatNumDate" & vbCrLf & vbTab & "\$sys.formatNumDate(${1:<Date>}, ${2:\<'yyyyMMdd[HHmmss]'>}) //Devuelve long" & vbCrLf &
-            "snippet PLAN.Function.formatStrDate" & vbCrLf & vbTab & "\$sys.formatStrDate(${1:< \$Dt >}, ${2:<'yyyyMMdd[HHmmss]'>}) //Devuelve string" & vbCrLf &
-            "snippet PLAN.Function.getDate(String)" & vbCrLf & vbTab & "\$sys.getDate(${1:<'[yyyyMMddHHmmss]'>}) //Devuelve \$Dt" & vbCrLf &
-            "snippet PLAN.Function.getDate(Int)" & vbCrLf & vbTab & "\$sys.getDate(${1:<[yyyyMMddHHmmss]>}) //Devuelte \$Dt" & vbCrLf &
-            "snippet PLAN.Function.getCurrentDate()" & vbCrLf & vbTab & "\$sys.getCurrentDate() //Devuelve \$Dt" & vbCrLf &
-            "snippet PLAN.Function.getOption('Key')" & vbCrLf & vbTab & "\$sys.getOption(${1:<Key>}) //Devuelve String" & vbCrLf &
-            "snippet PLAN.Function.getOption('Key','AltValue')" & vbCrLf & vbTab & "\$sys.getOption(${1:<'Key'>}, ${2:<'AltValue'>}) //Devuelve string" & vbCrLf &
-            "snippet PLAN.Function.translate('String')" & vbCrLf & vbTab & "\$sys.translate(${1:<'String'>}) //Devuelve string" & vbCrLf &
-            "snippet PLAN.Function.language('es')" & vbCrLf & vbTab & "\$sys.language(${1:<'es'>}) //Devuelve objeto \$language" & vbCrLf &
-            "snippet PLAN.Function.language('es').translate('String') As String" & vbCrLf & vbTab & "\$sys.language(${1:<'es'>}).translate(${2:<'String'>}) //Devuelve String" & vbCrLf &
-            "snippet PLAN.Function.language('es').Set(String key, String value)" & vbCrLf & vbTab & "\$sys.language(${1:<'es'>}).set(${2:<'key'>}, ${3:<'value'>}) //Devuelve String" & vbCrLf &
-            "snippet PLAN.USER.idContrato" & vbCrLf & vbTab & "\$sys.contract" & vbCrLf &
-            "snippet PLAN.USER.dni" & vbCrLf & vbTab & "\$sys.DNI" & vbCrLf &
-            "snippet PLAN.USER.language" & vbCrLf & vbTab & "\$sys.language" & vbCrLf &
-            "snippet PLAN.USER.culture" & vbCrLf & vbTab & "\$sys.culture" & vbCrLf &
-            "snippet PLAN.USER.idArea" & vbCrLf & vbTab & "\$sys.idArea" & vbCrLf
+            Dim sValue As String = SnippetFunctions & SnippetUser
             If CargarCte Then
                 sValue += SnippetConstants
             End If

@@ -16,15 +16,11 @@ Public Class cSnippetSQL : Inherits cSnippet
 "snippet PLAN.CAMPO.[%PLANTITULO%] [[%PLANCAMPO%]]" & vbCrLf & _
 vbTab & "[@PGS![%PLANCAMPO%]]" & vbCrLf
     ''' <summary>
-    ''' ${1:datetime} is the first tab stop, with datetime as its default text. The same entry is
-    ''' written inline in GetSnippetScope, so editing it here does not change that output.
+    ''' ${1:datetime} is the first tab stop, with datetime as its default text.
     ''' </summary>
     Public Const SnippetFunctions As String = _
 "snippet PLAN.BBDD.FormatoFecha" & vbCrLf & _
 vbTab & "Select dbo.FormatoFecha('${1:datetime}')" & vbCrLf
-    ''' <summary>
-    ''' Also copied inline in GetSnippetScope, so keep both in sync.
-    ''' </summary>
     Public Const SnippetUser As String = _
 "snippet PLAN.USER.IDCONTRATO" & vbCrLf & _
 vbTab & "[%IdContrato%]" & vbCrLf & _
@@ -124,13 +120,7 @@ vbTab & "SELECT '[@PGSFunc!AdvanceProcess (<idcontrato>,<idagenda>,<idbifurcacio
     ''' </summary>
     Public Shared ReadOnly Property GetSnippetScope(ByVal CargarCte As Boolean, ByVal CargarForms As Boolean, ByVal CargarFunc As Boolean) As String
         Get
-            ' This repeats SnippetFunctions and SnippetUser word for word instead of referencing
-            ' them, so an edit to those constants must be copied here too.
-            Dim sValue As String = "snippet PLAN.BBDD.FormatoFecha" & vbCrLf & vbTab & "Select dbo.FormatoFecha('${1:datetime}')" & vbCrLf &
-            "snippet PLAN.USER.IDCONTRATO" & vbCrLf & vbTab & "[%IdContrato%]" & vbCrLf &
-            "snippet PLAN.USER.IDPERSONAL" & vbCrLf & vbTab & "[%IdPersonal%]" & vbCrLf &
-            "snippet PLAN.USER.IDPUESTO" & vbCrLf & vbTab & "[%IdPuesto%]" & vbCrLf &
-            "snippet PLAN.USER.IDAREA" & vbCrLf & vbTab & "[%IdArea%]" & vbCrLf
+            Dim sValue As String = SnippetFunctions & SnippetUser
             If CargarCte Then
                 ' Appending only works because each constant ends with vbCrLf. A constant without
                 ' it would merge its last body line into the next header.
