@@ -120,12 +120,11 @@ Public Class cScript
 
         Try
 
-            Dim _arr() As String = Me.scriptSQL.Split(New String() {"[%GO%]"}, StringSplitOptions.None)
-            Dim iField As Integer
-            For iField = 0 To _arr.Length - 1
-                If Not cUtilCadena.IsNull(_arr(iField)) Then
-                    Dim SQL As String = _arr(iField)
-                    aBD.EjecutarComando(SQL)
+            Dim _Lotes() As String = Me.scriptSQL.Split(New String() {"[%GO%]"}, StringSplitOptions.None)
+            Dim iLote As Integer
+            For iLote = 0 To _Lotes.Length - 1
+                If Not cUtilCadena.IsNull(_Lotes(iLote)) Then
+                    aBD.EjecutarComando(_Lotes(iLote))
                 End If
             Next
             Me.Ok = True
