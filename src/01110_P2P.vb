@@ -183,7 +183,7 @@ End Class
 ''' names are views. Only AddToScript differs from the base.
 ''' </summary>
 Public Class CS_CFD_01110_P2P
-    Inherits _PWResources.CS_01110_P2P
+    Inherits CS_01110_P2P
 
     Sub New(ByVal aFv As Long)
         MyBase.New(aFv)
@@ -223,7 +223,7 @@ End Class
 ''' here.
 ''' </summary>
 Public Class CS_ORA_CFD_01110_P2P
-    Inherits _PWResources.CS_01110_P2P
+    Inherits CS_01110_P2P
     Sub New(ByVal aFv As Long)
         MyBase.New(aFv)
         Descripcion = "Tablas y vistas requeridas en el diseñador web del Plan"

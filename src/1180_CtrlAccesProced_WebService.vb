@@ -1,9 +1,6 @@
 Imports System
 Imports System.Linq
 
-#If Not DebugMode Then
-#End If
-
 ''' <summary>
 ''' Creates SYS_PROCEDIMIENTOSWEBSERVICE with an identity id, Nombre, a unique Alias and tipo,
 ''' and brings older copies of the table up to that shape. Every step tests before it changes

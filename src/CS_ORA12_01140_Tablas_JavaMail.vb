@@ -4,7 +4,7 @@
 ''' the two lookup tables.
 ''' </summary>
 Public Class CS_ORA12_01140_Tablas_JavaMail
-    Inherits _PWResources.CS_01140_Tablas_JavaMail
+    Inherits CS_01140_Tablas_JavaMail
     ''' <summary>
     ''' The only work of this constructor is to put one long PL/SQL text into scriptSQL, replacing
     ''' the text set by the base constructor.

@@ -2,7 +2,7 @@
 ''' PostgreSQL variant of the view script. Only scriptSQL differs from the base class here.
 ''' </summary>
 Public Class CS_PGSQL_01120_VISTA_BUSQUEDA_CALCULO
-    Inherits _PWResources.CS_01120_VISTA_BUSQUEDA_CALCULO
+    Inherits CS_01120_VISTA_BUSQUEDA_CALCULO
 
 
     ''' <summary>

@@ -212,7 +212,7 @@ Public Class cUpd
         Scr.Add(New CS_00151_Culture_diccionario_Timezone(20181116))
 
 
-        Scr.Add(New cS_01160_AutenticacionPlan(20181116))
+        Scr.Add(New CS_01160_AutenticacionPlan(20181116))
         Scr.Add(New CS_01180_CtrlAccesProced_WebService(20181116))
 
         If (Me.Version < 20181116) Then
@@ -285,7 +285,7 @@ Public Class cUpd
         Scr.Add(New CS_011500_MotorDeReglas(20181116))
         Scr.Add(New CS_00151_Culture_diccionario_Timezone(20181116))
 
-        Scr.Add(New cS_01160_AutenticacionPlan(20181116))
+        Scr.Add(New CS_01160_AutenticacionPlan(20181116))
         Scr.Add(New CS_01180_CtrlAccesProced_WebService(20181116))
 
         If (Me.Version < 20181116) Then
@@ -333,7 +333,7 @@ Public Class cUpd
 
         End If
         Scr.Add(New CS_ORA_00151_Timezone(20181116))
-        Scr.Add(New cS_ORA_01160_AutenticacionPlan(20181116))
+        Scr.Add(New CS_ORA_01160_AutenticacionPlan(20181116))
 
         If (Me.Version < 20181116) Then
             Scr.Add(New CS_OK(20181116))
@@ -349,7 +349,7 @@ Public Class cUpd
         Dim Scr As New List(Of cScript)
         If (Me.Version < 20180610) Then
 
-            Scr.Add(New cS_PGSQL_00000_Exists(20180610))
+            Scr.Add(New CS_PGSQL_00000_Exists(20180610))
             Scr.Add(New CS_PGSQL_0001_Revision(20180610))
 
         End If
