@@ -8,11 +8,8 @@ Public Class CS_PGSQL_01110_P2P
 
         Public Sub New(ByVal aFv As Int64)
 
-            ' The base constructor runs first, so the Check and scriptSQL values set below replace
-            ' whatever it assigned.
             MyBase.New(aFv)
 
-            ' An empty string discards any Check value the base constructor assigned.
             Me.Check = String.Empty
 
 

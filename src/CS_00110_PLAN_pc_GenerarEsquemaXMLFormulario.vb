@@ -7,9 +7,6 @@ Imports _Comunes
 Public Class CS_00110_PLAN_pc_GenerarEsquemaXMLFormulario
   Inherits cScript
 
-  ''' <summary>
-  ''' aF is passed unchanged to the cScript constructor.
-  ''' </summary>
   Public Sub New(ByVal aF As System.Int64)
     MyBase.New(aF)
     Descripcion = "PLAN_pc_GenerarEsquemaXMLFormulario (20171010)"

@@ -5,10 +5,6 @@
 Public Class CS_01120_VISTA_BUSQUEDA_CALCULO
 Inherits cScript
 
-    ''' <summary>
-    ''' aFv is passed unchanged to the cScript constructor. Descripcion, Nombre, Check and scriptSQL
-    ''' are set after it runs.
-    ''' </summary>
     Public Sub New(ByVal aFv As Long)
         MyBase.New(aFv)
 

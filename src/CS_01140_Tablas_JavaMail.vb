@@ -7,16 +7,10 @@ Public Class CS_01140_Tablas_JavaMail
     Inherits cScript
 
 
-    ''' <summary>
-    ''' aFv is passed unchanged to the cScript constructor; this class does nothing else with it.
-    ''' </summary>
     Public Sub New(aFv As Long)
-        ' VB requires the base constructor call as the first statement, so it runs before any
-        ' inherited field below is assigned.
         MyBase.New(aFv)
         Opcional = True
         Descripcion = "Tablas para JavaMail"
-        ' Nombre repeats the 01140 number carried by the class name.
         Nombre = "01140_TABLAS_JAVAMAIL"
         ' Check packs the expected schema into one string. Entries are split by '|'. A T*name
         ' entry names a table, and a C*table*col,col,... entry lists that table's columns. There

@@ -9,22 +9,7 @@
 Public Class CS_ORA11_01140_Tablas_JavaMail
     Inherits CS_01140_Tablas_JavaMail
 
-    ''' <summary>
-    ''' aFv is a 64-bit Long and is handed straight to the base constructor. Apart from that call,
-    ''' this constructor only assigns text, and none of its statements open a connection or execute
-    ''' SQL. Creating an instance is therefore cheap and has no effect on the database by itself.
-    ''' The schema changes happen only when the text in scriptSQL is run against an Oracle schema,
-    ''' and the order of the steps in that text matters, as described at the assignment.
-    ''' </summary>
     Public Sub New(ByVal aFv As Long)
-        ' Visual Basic requires the call to the base constructor to be the first statement of a
-        ' constructor, so the base part is fully initialised before scriptSQL is assigned below.
-        ' aFv is passed on exactly as received, with no range check or other use in this class.
-        ' scriptSQL is not declared in this class, so it is the inherited member. Because the
-        ' assignment comes after this call, any value the base constructor may put into scriptSQL
-        ' is replaced by the text below. The script text is a constant: whatever aFv holds, this
-        ' class always assigns the same SQL, so any variation by aFv can only come from the base
-        ' class.
         MyBase.New(aFv)
         scriptSQL = "
         /*TABLAS PARA JAVAMAIL ORACLE 11*/

@@ -5,14 +5,7 @@
 ''' </summary>
 Public Class CS_ORA12_01140_Tablas_JavaMail
     Inherits CS_01140_Tablas_JavaMail
-    ''' <summary>
-    ''' The only work of this constructor is to put one long PL/SQL text into scriptSQL, replacing
-    ''' the text set by the base constructor.
-    ''' </summary>
     Public Sub New(ByVal aFv As Long)
-        ' Visual Basic requires the base constructor call to be the first statement of a
-        ' constructor. So whatever the base constructor leaves in scriptSQL is always replaced by
-        ' the assignment that follows, and that assignment cannot be moved above this call.
         MyBase.New(aFv)
         'Sobreescribimos el script para toda la aplicación
         Me.scriptSQL = "

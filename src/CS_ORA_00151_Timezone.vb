@@ -6,9 +6,6 @@ Imports _Comunes
 Public Class CS_ORA_00151_Timezone
     Inherits CS_00151_Culture_diccionario_Timezone
 
-    ''' <summary>
-    ''' aF is passed unchanged to the base constructor, and nothing else here reads it.
-    ''' </summary>
     Sub New(ByVal aF As Long)
         MyBase.New(aF)
         Descripcion = "Globalización:Zonas horarias"

@@ -6,11 +6,8 @@ Public Class CS_ORA_01120_VISTA_BUSQUEDA_CALCULO
   Inherits CS_01120_VISTA_BUSQUEDA_CALCULO
 
   Public Sub New(ByVal aFv As Long)
-    ' MyBase.New runs before the assignments below, so any values the base constructor gives these
-    ' members are overwritten here. aFv is passed on unchanged.
     MyBase.New(aFv)
     Descripcion = "Tablas y vistas requeridas en el diseñador web del Plan"
-    ' The number here matches the one in the class name and the base class name.
     Nombre = "01120_VISTA_BUSQUEDA_CALCULO"
     Check = ""
     ' Every UNION ALL branch must return ten columns in the same order: FORMULARIO, ELEMENTO,

@@ -5,13 +5,7 @@ Public Class CS_PGSQL_01120_VISTA_BUSQUEDA_CALCULO
     Inherits CS_01120_VISTA_BUSQUEDA_CALCULO
 
 
-    ''' <summary>
-    ''' Builds the PostgreSQL script for the snippet search view. aFv is passed to the base
-    ''' constructor unchanged.
-    ''' </summary>
     Public Sub New(ByVal aFv As System.Int64)
-     ' The base constructor runs first, so any scriptSQL value it sets is replaced by the
-     ' assignment below.
      MyBase.New(aFv)
 ' The view's column names come only from the first SELECT: FORMULARIO, ELEMENTO, TIPOELEMENTO,
 ' CALCULO_VARCHAR, CALCULO_TEXT, DETALLE, TABLA, ID, EDITFORM and EDITID. Aliases in later

@@ -6,14 +6,7 @@
 Public Class CS_PGSQL_01140_Tablas_JavaMail
 	Inherits CS_01140_Tablas_JavaMail
 
-	''' <summary>
-	''' aFv is passed unchanged to the base constructor and not used here; the class adds no state
-	''' of its own.
-	''' </summary>
 	Sub New(ByVal aFv As Long)
-		' In VB, MyBase.New must be the first statement of a constructor. The base constructor
-		' therefore runs before scriptSQL is assigned below, and anything it leaves in scriptSQL
-		' is replaced by this PostgreSQL text.
 		MyBase.New(aFv)
 
 		scriptSQL="

@@ -134,8 +134,6 @@ Public Class CS_PGSQL_0001_Revision
     Inherits CS_ORA_0001_Revision
 
     Sub New(ByVal aF As Long)
-        ' The base constructor runs first, so its fields are already set when scriptSQL is
-        ' overwritten below.
         MyBase.New(aF)
         ' For a row with CopiadoDesde set, each text column shows the source row's value unless
         ' that value is null or empty; otherwise it shows the row's own value. coalesce turns null
